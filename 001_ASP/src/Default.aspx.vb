@@ -4,6 +4,7 @@ Imports Sydavia.SED
 
 Partial Public Class _Default
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get

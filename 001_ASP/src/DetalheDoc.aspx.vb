@@ -17,6 +17,7 @@ Imports Sydavia.SED
 
 Partial Public Class DetalheDoc
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get

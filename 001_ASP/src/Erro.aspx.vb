@@ -1,5 +1,6 @@
 Partial Class Erro
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Only the first request builds the text. A click on btnHome posts back and redirects

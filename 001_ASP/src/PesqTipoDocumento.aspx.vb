@@ -8,6 +8,7 @@ Imports DevExpress.XtraPrinting
 Imports System.Web.UI
 Partial Class PesqTipoDocumento
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get

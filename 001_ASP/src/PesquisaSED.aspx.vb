@@ -12,6 +12,7 @@ Imports System.Drawing
 
 Partial Public Class PesquisaSED
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get

@@ -13,6 +13,7 @@ Imports Sydavia.SED
 
 Partial Public Class Visualiza_Pdf
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get

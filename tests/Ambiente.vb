@@ -1,0 +1,24 @@
+Imports System.IO
+Imports System.Reflection
+Imports Sydavia.SED
+
+''' <summary>
+''' Raiz do repositório (tirada do local de tests/bin/Tests.dll) e a conexão montada como o site a
+''' monta, pelo arquivo de parâmetros de 001_ASP/src.
+''' </summary>
+Public Module Ambiente
+
+    Public ReadOnly Property Raiz As String
+        Get
+            Dim strDll As String = New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath
+            Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(strDll), "..", ".."))
+        End Get
+    End Property
+
+    Public ReadOnly Property ConnectionString As String
+        Get
+            Return New XMLParametros(Path.Combine(Raiz, "001_ASP", "src")).AppWebParametros.ConnectionString
+        End Get
+    End Property
+
+End Module
