@@ -22,7 +22,7 @@ fi
 if ! escutando; then
     echo "create or alter user SYSDBA password '$SENHA' using plugin Srp; commit;" |
         runuser -u firebird -- isql-fb -q -b -user SYSDBA "$SEGURANCA"
-    runuser -u firebird -- /usr/sbin/fbguard -daemon -forever
+    runuser -u firebird -- /usr/sbin/fbguard -daemon -forever < /dev/null > /dev/null 2>&1
     for _ in $(seq 1 30); do
         escutando && break
         sleep 1

@@ -19,11 +19,14 @@ rm -f "$run/fastcgi.sock"
 sed -e "s|@PORTA@|$porta|g" -e "s|@SITE@|$site|g" -e "s|@RUN@|$run|g" scripts/nginx.conf > "$run/nginx.conf"
 
 # The pages read "<site>\AppParametros\SED Parametros.XML" and LocalPDF relative to the site root.
-(cd "$site" && MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$site" \
-   /socket=unix:"$run/fastcgi.sock" > "$run/fastcgi.log" 2>&1 & echo $! > "$run/fastcgi.pid")
+cd "$site"
+MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$site" /socket=unix:"$run/fastcgi.sock" \
+  < /dev/null > "$run/fastcgi.log" 2>&1 &
+echo $! > "$run/fastcgi.pid"
+cd - > /dev/null
 for _ in $(seq 1 30); do [ -S "$run/fastcgi.sock" ] && break; sleep 1; done
 chmod 666 "$run/fastcgi.sock"
-nginx -c "$run/nginx.conf" -p "$run"
+nginx -c "$run/nginx.conf" -p "$run" < /dev/null > /dev/null 2>&1
 
 for _ in $(seq 1 60); do
   curl -s -o /dev/null "http://127.0.0.1:$porta/Erro.aspx" && break
