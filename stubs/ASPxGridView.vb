@@ -286,18 +286,28 @@ Namespace DevExpress.Web.ASPxGridView
 
         ' Chave da linha: os valores de KeyFieldName em JSON (ou a posição, sem KeyFieldName).
         Private Function Chave(linha As DataRow) As String
+            Dim valores As List(Of String) = CamposChave(linha)
+            If valores.Count = 0 Then valores.Add("#" & linha.Table.Rows.IndexOf(linha).ToString(CultureInfo.InvariantCulture))
+            ' Rows that repeat the key (a body search gives one row an item) are told apart by
+            ' their order, so that a click selects only the row clicked.
+            Dim repetidas As Integer = 0
+            For Each outra As DataRow In linha.Table.Rows
+                If outra Is linha Then Exit For
+                If KeyFieldName.Trim() <> "" AndAlso Json.Serialize(CamposChave(outra)) = Json.Serialize(valores) Then repetidas += 1
+            Next
+            If repetidas > 0 Then valores.Add("#" & repetidas.ToString(CultureInfo.InvariantCulture))
+            Return Json.Serialize(valores)
+        End Function
+
+        Private Function CamposChave(linha As DataRow) As List(Of String)
             Dim valores As New List(Of String)
             For Each campo As String In KeyFieldName.Split(";"c)
                 campo = campo.Trim()
                 If campo = "" Then Continue For
-                If Not linha.Table.Columns.Contains(campo) Then
-                    valores.Clear()
-                    Exit For
-                End If
+                If Not linha.Table.Columns.Contains(campo) Then Return New List(Of String)
                 valores.Add(Convert.ToString(linha(campo), CultureInfo.InvariantCulture))
             Next
-            If valores.Count = 0 Then valores.Add("#" & linha.Table.Rows.IndexOf(linha).ToString(CultureInfo.InvariantCulture))
-            Return Json.Serialize(valores)
+            Return valores
         End Function
 
         Private Shared Function TextoCelula(valor As Object) As String

@@ -131,14 +131,14 @@ Public Class PaginasTests
     <Fact>
     Public Sub Detalhe_PalavrasDoItemPorPagina()
         Dim objNavegador As Navegador = Pesquisa(Sessao(), "Opcao1", "rbCorpoDoc", "txtBuscaPalavras", "pavimentação")
-        objNavegador.Seleciona("CHAVE_IND", "DOC0003-1.pdf")
+        ' Items 1 and 2 of document 3 share the grid's key: the second one is picked.
+        objNavegador.Seleciona("CHAVE_IND", "DOC0003-2.pdf")
         Assert.Contains("ConsultaDetalheDoc();", objNavegador.PostBack("btnVerDetalhe"))
 
         objNavegador.Metodo("PesquisaSED.aspx", "LimpaSessaoCadastrosBasicos", New With {.strPagina = "DetalheDoc.aspx"})
         objNavegador.Abrir("DetalheDoc.aspx")
-        Assert.Equal("1,2", objNavegador.Coluna("PAG"))
-        Assert.Equal("2,1", objNavegador.Coluna("OCORRENCIAS"))
-        Assert.Contains("window.open('Visualiza_Pdf.aspx?Arq=DOC0003-1.pdf'", objNavegador.PostBack("btnOK"))
+        Assert.Equal("PAVIMENTACAO 1 1", objNavegador.Coluna("PALAVRA") & " " & objNavegador.Coluna("PAG") & " " & objNavegador.Coluna("OCORRENCIAS"))
+        Assert.Contains("window.open('Visualiza_Pdf.aspx?Arq=DOC0003-2.pdf'", objNavegador.PostBack("btnOK"))
     End Sub
 
     <Fact>
