@@ -162,6 +162,7 @@ Namespace DevExpress.Web.ASPxGridView
 
         Private Shared ReadOnly Json As New JavaScriptSerializer()
         Private _tabela As DataTable
+        Private _chaves As Dictionary(Of DataRow, String)
         Private _pagina As Integer
         Private _filtro As String = ""
         Private _filtroAtivo As Boolean
@@ -222,6 +223,7 @@ Namespace DevExpress.Web.ASPxGridView
             MyBase.DataBind()
             If _estadoCarregado Then _pagina = 0
             _tabela = TryCast(DataSource, DataTable)
+            _chaves = Nothing
             If _tabela Is Nothing AndAlso TypeOf DataSource Is DataView Then _tabela = DirectCast(DataSource, DataView).ToTable()
             If _tabela Is Nothing Then Return
             For Each dc As DataColumn In _tabela.Columns
@@ -284,30 +286,34 @@ Namespace DevExpress.Web.ASPxGridView
             Return linhas
         End Function
 
-        ' Chave da linha: os valores de KeyFieldName em JSON (ou a posição, sem KeyFieldName).
+        ' Chave de cada linha: os valores de KeyFieldName em JSON (ou a posição, sem KeyFieldName).
+        ' Linhas que repetem a chave (a pesquisa no corpo traz uma linha por item) levam a ordem da
+        ' repetição, para que um clique escolha só a linha clicada. Calculadas uma vez por tabela.
         Private Function Chave(linha As DataRow) As String
-            Dim valores As List(Of String) = CamposChave(linha)
-            If valores.Count = 0 Then valores.Add("#" & linha.Table.Rows.IndexOf(linha).ToString(CultureInfo.InvariantCulture))
-            ' Rows that repeat the key (a body search gives one row an item) are told apart by
-            ' their order, so that a click selects only the row clicked.
-            Dim repetidas As Integer = 0
-            For Each outra As DataRow In linha.Table.Rows
-                If outra Is linha Then Exit For
-                If KeyFieldName.Trim() <> "" AndAlso Json.Serialize(CamposChave(outra)) = Json.Serialize(valores) Then repetidas += 1
-            Next
-            If repetidas > 0 Then valores.Add("#" & repetidas.ToString(CultureInfo.InvariantCulture))
-            Return Json.Serialize(valores)
-        End Function
-
-        Private Function CamposChave(linha As DataRow) As List(Of String)
-            Dim valores As New List(Of String)
-            For Each campo As String In KeyFieldName.Split(";"c)
-                campo = campo.Trim()
-                If campo = "" Then Continue For
-                If Not linha.Table.Columns.Contains(campo) Then Return New List(Of String)
-                valores.Add(Convert.ToString(linha(campo), CultureInfo.InvariantCulture))
-            Next
-            Return valores
+            If _chaves Is Nothing Then
+                _chaves = New Dictionary(Of DataRow, String)
+                Dim repeticoes As New Dictionary(Of String, Integer)
+                For i As Integer = 0 To _tabela.Rows.Count - 1
+                    Dim valores As New List(Of String)
+                    For Each campo As String In KeyFieldName.Split(";"c)
+                        campo = campo.Trim()
+                        If campo = "" Then Continue For
+                        If Not _tabela.Columns.Contains(campo) Then
+                            valores.Clear()
+                            Exit For
+                        End If
+                        valores.Add(Convert.ToString(_tabela.Rows(i)(campo), CultureInfo.InvariantCulture))
+                    Next
+                    If valores.Count = 0 Then valores.Add("#" & i.ToString(CultureInfo.InvariantCulture))
+                    Dim strValores As String = Json.Serialize(valores)
+                    Dim repetidas As Integer = 0
+                    repeticoes.TryGetValue(strValores, repetidas)
+                    repeticoes(strValores) = repetidas + 1
+                    If repetidas > 0 Then valores.Add("#" & repetidas.ToString(CultureInfo.InvariantCulture))
+                    _chaves(_tabela.Rows(i)) = Json.Serialize(valores)
+                Next
+            End If
+            Return _chaves(linha)
         End Function
 
         Private Shared Function TextoCelula(valor As Object) As String
