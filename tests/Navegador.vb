@@ -18,7 +18,10 @@ Public Class Navegador
     Public Property Pagina As String
 
     Public Function Abrir(strPagina As String) As String
-        Dim resposta As HttpResponseMessage = _cliente.GetAsync(strPagina).Result
+        Return Recebe(_cliente.GetAsync(strPagina).Result)
+    End Function
+
+    Private Function Recebe(resposta As HttpResponseMessage) As String
         Pagina = resposta.RequestMessage.RequestUri.AbsolutePath.TrimStart("/"c)
         Html = resposta.Content.ReadAsStringAsync().Result
         Return Html
@@ -57,10 +60,7 @@ Public Class Navegador
         campos("__EVENTTARGET") = If(strAlvo = "" OrElse Nome(strAlvo) = "", strAlvo, Nome(strAlvo))
         campos("__EVENTARGUMENT") = strArgumento
 
-        Dim resposta As HttpResponseMessage = _cliente.PostAsync(Pagina, New FormUrlEncodedContent(campos)).Result
-        Pagina = resposta.RequestMessage.RequestUri.AbsolutePath.TrimStart("/"c)
-        Html = resposta.Content.ReadAsStringAsync().Result
-        Return Html
+        Return Recebe(_cliente.PostAsync(Pagina, New FormUrlEncodedContent(campos)).Result)
     End Function
 
     ''' <summary>Chama o método de página; devolve o valor "d" da resposta, ou falha com o status.</summary>
@@ -75,20 +75,23 @@ Public Class Navegador
         Return _cliente.GetAsync(strPagina).Result.StatusCode
     End Function
 
+    ''' <summary>Linhas da grade mostradas na última página: chave ("k") e valores ("v").</summary>
+    Private Function Linhas() As List(Of Dictionary(Of String, Object))
+        Dim lstLinhas As New List(Of Dictionary(Of String, Object))
+        For Each m As Match In Regex.Matches(Html, "data-row=""([^""]*)""")
+            lstLinhas.Add(New JavaScriptSerializer().Deserialize(Of Dictionary(Of String, Object))(WebUtility.HtmlDecode(m.Groups(1).Value)))
+        Next
+        Return lstLinhas
+    End Function
+
     ''' <summary>Valores da coluna nas linhas da grade mostradas na última página.</summary>
     Public Function Coluna(strCampo As String) As String
-        Dim lstValores As New List(Of String)
-        For Each m As Match In Regex.Matches(Html, "data-row=""([^""]*)""")
-            Dim linha As Dictionary(Of String, Object) = New JavaScriptSerializer().Deserialize(Of Dictionary(Of String, Object))(WebUtility.HtmlDecode(m.Groups(1).Value))
-            lstValores.Add(CStr(CType(linha("v"), Dictionary(Of String, Object))(strCampo)))
-        Next
-        Return String.Join(",", lstValores)
+        Return String.Join(",", Linhas().Select(Function(linha) CStr(CType(linha("v"), Dictionary(Of String, Object))(strCampo))))
     End Function
 
     ''' <summary>Escolhe a linha da grade cujo campo tem o valor (postback da grade com a chave da linha).</summary>
     Public Function Seleciona(strCampo As String, strValor As String) As String
-        For Each m As Match In Regex.Matches(Html, "data-row=""([^""]*)""")
-            Dim linha As Dictionary(Of String, Object) = New JavaScriptSerializer().Deserialize(Of Dictionary(Of String, Object))(WebUtility.HtmlDecode(m.Groups(1).Value))
+        For Each linha As Dictionary(Of String, Object) In Linhas()
             If CStr(CType(linha("v"), Dictionary(Of String, Object))(strCampo)) = strValor Then Return PostBack(strAlvo:="grdVisualiza", strArgumento:="SELECT:" & CStr(linha("k")))
         Next
         Throw New InvalidOperationException(strCampo & " = " & strValor & " não está na grade")

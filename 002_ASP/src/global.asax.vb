@@ -18,8 +18,9 @@ Public Class global_asax
         ' Fires when an error occurs
         ' Mono wraps an HttpException thrown by a page (Visualiza_Pdf's 404) in an
         ' HttpUnhandledException; the response keeps the page's own status code.
-        Dim objErro As HttpException = TryCast(Server.GetLastError().InnerException, HttpException)
-        If TypeOf Server.GetLastError() Is HttpUnhandledException AndAlso objErro IsNot Nothing Then
+        Dim objUltimoErro As Exception = Server.GetLastError()
+        Dim objErro As HttpException = TryCast(objUltimoErro.InnerException, HttpException)
+        If TypeOf objUltimoErro Is HttpUnhandledException AndAlso objErro IsNot Nothing Then
             Server.ClearError()
             Response.StatusCode = objErro.GetHttpCode()
         End If

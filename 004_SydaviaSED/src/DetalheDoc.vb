@@ -22,8 +22,9 @@ Public Class DetalheDoc
         lstParametros.Add(New FbParameter("@CODIGO", strCodigo))
         lstParametros.Add(New FbParameter("@ITEM", strItem))
         For Each strPalavra As String In UsoGeral.Palavras(UsoGeral.RemoveAcentos(strBusca).ToUpper())
-            lstTermos.Add("Y.PALAVRA_DPL LIKE @P" & lstTermos.Count)
-            lstParametros.Add(New FbParameter("@P" & (lstTermos.Count - 1), "%" & strPalavra & "%"))
+            Dim strParametro As String = "@P" & lstTermos.Count
+            lstTermos.Add("Y.PALAVRA_DPL LIKE " & strParametro)
+            lstParametros.Add(New FbParameter(strParametro, "%" & strPalavra & "%"))
         Next
 
         sbQuery.Append("SELECT Y.EMPRESA_DPL, Y.CODIGO_DOC_DPL, Y.ITEM_DPL, G.CHAVE_IND, Y.PALAVRA_DPL AS PALAVRA, Y.PAGINA_DPL AS PAG, COUNT(*) AS OCORRENCIAS ")
