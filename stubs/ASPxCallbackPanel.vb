@@ -6,24 +6,16 @@ Imports System.Web.UI.WebControls
 
 Namespace DevExpress.Web.ASPxPanel
 
-    ' Conteúdo do painel: desenha só os filhos, sem marca própria.
+    ' Conteúdo do painel: como o conteúdo de uma aba, desenha só os filhos, sem marca própria.
     Public Class PanelContent
-        Inherits WebControl
-
-        Protected Overrides Sub Render(writer As HtmlTextWriter)
-            RenderChildren(writer)
-        End Sub
+        Inherits Global.DevExpress.Web.ASPxClasses.ContentControl
     End Class
 
     Public Class PanelCollection
-        Private ReadOnly _dono As Control
+        Inherits Global.DevExpress.Web.ASPxClasses.ColecaoConteudo(Of PanelContent)
 
         Friend Sub New(dono As Control)
-            _dono = dono
-        End Sub
-
-        Public Sub Add(conteudo As PanelContent)
-            _dono.Controls.Add(conteudo)
+            MyBase.New(dono)
         End Sub
     End Class
 

@@ -17,15 +17,24 @@ Namespace DevExpress.Web.ASPxClasses
         End Sub
     End Class
 
-    Public Class ContentControlCollection
+    ' Coleção de conteúdos (das abas e dos painéis): cada conteúdo entra logo na árvore do dono.
+    Public Class ColecaoConteudo(Of T As Control)
         Private ReadOnly _dono As Control
 
         Friend Sub New(dono As Control)
             _dono = dono
         End Sub
 
-        Public Sub Add(conteudo As ContentControl)
+        Public Sub Add(conteudo As T)
             _dono.Controls.Add(conteudo)
+        End Sub
+    End Class
+
+    Public Class ContentControlCollection
+        Inherits ColecaoConteudo(Of ContentControl)
+
+        Friend Sub New(dono As Control)
+            MyBase.New(dono)
         End Sub
     End Class
 
