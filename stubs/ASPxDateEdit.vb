@@ -4,7 +4,6 @@
 Imports System.Collections.Specialized
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
-Imports DevExpress.Web.ASPxClasses
 
 Namespace DevExpress.Web.ASPxEditors
 
@@ -51,16 +50,6 @@ Namespace DevExpress.Web.ASPxEditors
             writer.AddAttribute(HtmlTextWriterAttribute.Type, "text")
             writer.AddAttribute(HtmlTextWriterAttribute.Name, UniqueID)
             writer.AddAttribute(HtmlTextWriterAttribute.Value, Text)
-        End Sub
-
-        ' Com ClientInstanceName, o script da página lê e grava o texto por GetText()/SetText(t).
-        Protected Overrides Sub OnPreRender(e As EventArgs)
-            MyBase.OnPreRender(e)
-            If ClientInstanceName <> "" Then
-                RegistraScript(Me, "(function(){var id=" & Js(ClientID) & ";window[" & Js(ClientInstanceName) & "]={" &
-                    "GetText:function(){return document.getElementById(id).value;}," &
-                    "SetText:function(t){document.getElementById(id).value=t;}};})();")
-            End If
         End Sub
 
         Public Function LoadPostData(postDataKey As String, postCollection As NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData

@@ -89,7 +89,7 @@ Namespace DevExpress.Web.ASPxGridView
     End Class
 
     Public Class GridViewClientSideEvents
-        ' Texto de uma função JavaScript "function(s, e) {...}"; e.visibleIndex é a linha.
+        ' Texto de uma função JavaScript "function(s, e) {...}".
         Public Property RowDblClick As String = ""
     End Class
 
@@ -224,7 +224,6 @@ Namespace DevExpress.Web.ASPxGridView
             If _estadoCarregado Then _pagina = 0
             _tabela = TryCast(DataSource, DataTable)
             _chaves = Nothing
-            If _tabela Is Nothing AndAlso TypeOf DataSource Is DataView Then _tabela = DirectCast(DataSource, DataView).ToTable()
             If _tabela Is Nothing Then Return
             For Each dc As DataColumn In _tabela.Columns
                 If Columns(dc.ColumnName) Is Nothing Then Columns.Add(New GridViewDataColumn(dc.ColumnName, Columns.Count))
@@ -349,11 +348,11 @@ Namespace DevExpress.Web.ASPxGridView
                 "function el(){return document.getElementById(id);}" &
                 "function sel(){var e=el();return e?JSON.parse(e.getAttribute('data-sel')||'[]'):[];}" &
                 "g.GetSelectedRowCount=function(){return sel().length;};" &
-                "g.GetSelectedFieldValues=function(f,cb){var s=sel(),r=[];for(var i=0;i<s.length;i++)r.push(s[i].v[f]);if(typeof cb=='function')cb(r);return r;};" &
+                "g.GetSelectedFieldValues=function(f){var s=sel(),r=[];for(var i=0;i<s.length;i++)r.push(s[i].v[f]);return r;};" &
                 "g._click=function(tr){if(/\bsgs\b/.test(tr.className))return;var rs=el().getElementsByTagName('tr');" &
                 "for(var i=0;i<rs.length;i++)rs[i].className=rs[i].className.replace(/ ?\bsgs\b/,'');tr.className+=' sgs';" &
                 "var d=JSON.parse(tr.getAttribute('data-row'));el().setAttribute('data-sel',JSON.stringify([d]));__doPostBack(uid,'SELECT:'+d.k);};" &
-                "g._dblclick=function(tr){if(dbl)dbl(g,{visibleIndex:+tr.getAttribute('data-vi')});};})();")
+                "g._dblclick=function(tr){if(dbl)dbl(g,{});};})();")
         End Sub
 
         Protected Overrides Sub AddAttributesToRender(writer As HtmlTextWriter)
@@ -411,7 +410,7 @@ Namespace DevExpress.Web.ASPxGridView
                 Dim linha As DataRow = linhas(i)
                 Dim chamada As String = "window[" & Js(NomeCliente) & "]."
                 h.Append("<tr class=""sgr").Append(If((i - _pagina * tamanho) Mod 2 = 1, " sga", ""))
-                h.Append(If(ChavesSelecionadas.Contains(Chave(linha)), " sgs", "")).Append(""" data-vi=""").Append(i)
+                h.Append(If(ChavesSelecionadas.Contains(Chave(linha)), " sgs", ""))
                 h.Append(""" data-row=""").Append(Enc(Json.Serialize(DadosLinha(linha)))).Append("""")
                 If clique Then h.Append(" onclick=""").Append(Enc(chamada & "_click(this)")).Append("""")
                 If ClientSideEvents.RowDblClick <> "" Then h.Append(" ondblclick=""").Append(Enc(chamada & "_dblclick(this)")).Append("""")

@@ -217,17 +217,15 @@ Namespace DevExpress.XtraReports.Web
         End Sub
 
         Public Property ReportViewer As ReportViewer
-        Public Property ReportViewerID As String = ""
         Public Property ShowDefaultButtons As Boolean = True
         Public ReadOnly Property Images As New ReportToolbarImages()
         Public ReadOnly Property Items As New ReportToolbarItemCollection()
         Public ReadOnly Property Styles As New ReportToolbarStyles()
 
-        ' O visualizador vem de ReportViewerID ou, como nas páginas, da ligação feita no evento
-        ' DataBinding; sem DataBind da página, o próprio toolbar dispara essa ligação.
+        ' O visualizador vem, como nas páginas, da ligação feita no evento DataBinding; sem DataBind
+        ' da página, o próprio toolbar dispara essa ligação.
         Protected Overrides Sub OnPreRender(e As EventArgs)
             MyBase.OnPreRender(e)
-            If ReportViewer Is Nothing AndAlso ReportViewerID <> "" Then ReportViewer = TryCast(NamingContainer.FindControl(ReportViewerID), ReportViewer)
             If ReportViewer Is Nothing Then DataBind()
         End Sub
 

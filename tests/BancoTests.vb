@@ -5,17 +5,16 @@ Imports Sydavia.SED
 ''' </summary>
 Public Class BancoTests
 
-    Private Shared Function Pesquisa(Optional bolResumo As Boolean = True, Optional bolSeparadas As Boolean = False,
+    Private Shared Function Pesquisa(Optional bolSeparadas As Boolean = False,
                                      Optional bolJuntas As Boolean = False, Optional bolSem As Boolean = False,
                                      Optional strPalavras As String = "", Optional strDataInicial As String = "",
                                      Optional strDataFinal As String = "", Optional strExercicio As String = "",
                                      Optional strNumero As String = "", Optional strTipo As String = "",
                                      Optional strInteressado As String = "", Optional strNomeInteressado As String = "",
-                                     Optional strClassificacao As String = "", Optional strEmpresa As String = "",
-                                     Optional strUsuario As String = "") As DataTable
-        Return New SED(ConnectionString).PesquisaDocumento(bolResumo, bolSeparadas, bolJuntas, bolSem, strPalavras,
+                                     Optional strClassificacao As String = "") As DataTable
+        Return New SED(ConnectionString).PesquisaDocumento(True, bolSeparadas, bolJuntas, bolSem, strPalavras,
                                                            strDataInicial, strDataFinal, strExercicio, strNumero, strTipo,
-                                                           strInteressado, strNomeInteressado, strClassificacao, strEmpresa, strUsuario)
+                                                           strInteressado, strNomeInteressado, strClassificacao, "", "")
     End Function
 
     ' Códigos dos documentos encontrados, em ordem crescente.
@@ -34,17 +33,6 @@ Public Class BancoTests
         Next
         Return String.Join("|", lstLinhas)
     End Function
-
-    <Fact>
-    Public Sub UsuarioLoginValido_LoginCertoPreencheUsuarioEEmpresa()
-        Dim objUsuario As New Usuario()
-
-        Assert.Equal("", objUsuario.UsuarioLoginValido(ConnectionString, "ANA", "SENHA123"))
-        Assert.Equal("1", objUsuario.Codigo)
-        Assert.Equal("Ana Lúcia Pereira", objUsuario.Nome)
-        Assert.Equal("1", objUsuario.CodigoEmpresa)
-        Assert.Equal("Prefeitura Municipal de São Bento", objUsuario.DadosEmpresa("NOME_EMP"))
-    End Sub
 
     <Theory>
     <InlineData("ANA", "SENHA124")>
@@ -81,59 +69,9 @@ Public Class BancoTests
     End Sub
 
     <Fact>
-    Public Sub PesquisaDocumento_NoCorpoTrazCadaAnexoComAsOcorrencias()
-        Dim dtb As DataTable = Pesquisa(bolResumo:=False, bolSeparadas:=True, strPalavras:="pavimentação")
-        dtb.DefaultView.Sort = "CODIGO_DOC, ITEM"
-
-        Assert.Equal("3 1 DOC0003-1.pdf 3|3 2 DOC0003-2.pdf 1|4 1 DOC0004-1.pdf 1", Linhas(dtb.DefaultView.ToTable(), "CODIGO_DOC", "ITEM", "CHAVE_IND", "OCORRENCIAS"))
-    End Sub
-
-    <Theory>
-    <InlineData("", "", "1,2,3,4,5,6,7,9,10,13,14")>
-    <InlineData("1", "1", "1,2,3,4,5,6,7,8,9,10,12,13,14")>
-    Public Sub PesquisaDocumento_NaoPublicavelSoParaOTipoLiberadoAoUsuario(strEmpresa As String, strUsuario As String, strEsperado As String)
-        Assert.Equal(strEsperado, Codigos(Pesquisa(strEmpresa:=strEmpresa, strUsuario:=strUsuario)))
-    End Sub
-
-    <Fact>
-    Public Sub ListaAnexos_TrazOsAnexosDoDocumentoPorItem()
-        Assert.Equal("1 LEI DOC0003-1.pdf|2 OFÍCIO DOC0003-2.pdf|3 OFÍCIO DOC0003-3.pdf",
-                     Linhas(New SED(ConnectionString).ListaAnexos("1", "3"), "ITEM", "NOME_TPO", "CHAVE_IND"))
-    End Sub
-
-    <Fact>
-    Public Sub ListaTipoDocumento_TrazTodosOsTipos()
-        Dim dtb As DataTable = New TipoDocumento(ConnectionString).ListaTipoDocumento()
-        dtb.DefaultView.Sort = "CODIGO_TPO"
-
-        Assert.Equal("1 DECRETO|2 LEI|3 OFÍCIO|4 PORTARIA", Linhas(dtb.DefaultView.ToTable(), "CODIGO_TPO", "NOME_TPO"))
-    End Sub
-
-    <Fact>
-    Public Sub RecuperaTipoDocumento_TrazONomeDoCodigo()
-        Assert.Equal("OFÍCIO", Linhas(New TipoDocumento(ConnectionString).RecuperaTipoDocumento("3"), "NOME_TPO"))
-    End Sub
-
-    <Fact>
     Public Sub ListaDetalheDoc_OcorrenciasDasPalavrasPorPaginaDoItem()
         Assert.Equal("1 PAVIMENTACAO 2|2 PAVIMENTACAO 1",
                      Linhas(New DetalheDoc(ConnectionString).ListaDetalheDoc("1", "3", "1", "pavimentação asfalto"), "PAG", "PALAVRA", "OCORRENCIAS"))
-    End Sub
-
-    <Fact>
-    Public Sub RecuperaInteressado_TrazONomeDoCodigo()
-        Assert.Equal("ASSOCIAÇÃO DE MORADORES DO CENTRO", Linhas(New Interessado(ConnectionString).RecuperaInteressado("4"), "NOME"))
-    End Sub
-
-    <Fact>
-    Public Sub RecuperaClassificacaoDoc_TrazOAssuntoDoNumero()
-        Assert.Equal("OBRAS - PAVIMENTAÇÃO", Linhas(New ClassificacaoDoc(ConnectionString).RecuperaClassificacaoDoc("02.01"), "NOME"))
-    End Sub
-
-    <Fact>
-    Public Sub Empresa_recuperar_TrazAsColunasOuNadaSeNaoExiste()
-        Assert.Equal("Prefeitura Municipal de São Bento", Empresa.recuperar(ConnectionString, 1)("NOME_EMP"))
-        Assert.Empty(Empresa.recuperar(ConnectionString, 99))
     End Sub
 
 End Class

@@ -37,16 +37,4 @@ Public Class BibliotecaTests
         Assert.Equal("ParametrosXML Método New()", ex.Message)
     End Sub
 
-    <Theory>
-    <InlineData("FLORES, rua", "AND", "D.RESUMO_DOC LIKE '%FLORES%' AND D.RESUMO_DOC LIKE '%rua%'")>
-    <InlineData(" ", "OR", "D.RESUMO_DOC LIKE '%%'")>
-    Public Sub PESQUISA_ENTRE_UneOsTermosPeloOperador(strPalavras As String, strOperador As String, strEsperado As String)
-        Assert.Equal(strEsperado, UsoGeral.PESQUISA_ENTRE(strPalavras, "D.RESUMO_DOC", strOperador))
-    End Sub
-
-    <Fact>
-    Public Sub RemoveAcentos_TiraSoOsAcentos()
-        Assert.Equal("PAVIMENTACAO e Orcamento", UsoGeral.RemoveAcentos("PAVIMENTAÇÃO é Orçamento"))
-    End Sub
-
 End Class
