@@ -13,9 +13,10 @@ Public Class Navegador
     Private ReadOnly _cliente As New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer()}) With {
         .BaseAddress = New Uri(If(Environment.GetEnvironmentVariable("SED_URL"), "http://127.0.0.1:8080/"))}
 
-    ''' <summary>Última página recebida e o seu endereço.</summary>
+    ''' <summary>Última página recebida, o seu endereço e o charset que a resposta nomeia.</summary>
     Public Property Html As String
     Public Property Pagina As String
+    Public Property Charset As String
 
     Public Function Abrir(strPagina As String) As String
         Return Recebe(_cliente.GetAsync(strPagina).Result)
@@ -24,6 +25,7 @@ Public Class Navegador
     Private Function Recebe(resposta As HttpResponseMessage) As String
         Pagina = resposta.RequestMessage.RequestUri.AbsolutePath.TrimStart("/"c)
         Html = resposta.Content.ReadAsStringAsync().Result
+        Charset = resposta.Content.Headers.ContentType?.CharSet
         Return Html
     End Function
 

@@ -160,15 +160,21 @@ Public Class PaginasTests
         Dim objNavegador As Navegador = Sessao()
         Assert.Throws(Of Net.Http.HttpRequestException)(Sub() objNavegador.Metodo("PesquisaSED.aspx", "ValidarTipoDocumento", New With {.strCodigo = "x"}))
         Assert.Contains("Classe Banco Método RecuperaTipoDocumento<br>", WebUtility.HtmlDecode(objNavegador.Abrir("Erro.aspx")))
+
+        Pesquisa(objNavegador, "datDocInicial", "31/02/2021", "datDocFinal", "10/03/2021")
+        Assert.Equal("Erro.aspx", objNavegador.Pagina)
+        Assert.Contains("Classe SED -> Método PesquisaDocumento<br>", WebUtility.HtmlDecode(objNavegador.Html))
     End Sub
 
     <Theory>
     <InlineData("ShowRelatorio.aspx")>
     <InlineData("ShowRelatorioPaisagem.aspx")>
     Public Sub Relatorios_AbremComABarra(strPagina As String)
-        Dim strHtml As String = Sessao().Abrir(strPagina)
+        Dim objNavegador As Navegador = Sessao()
+        Dim strHtml As String = objNavegador.Abrir(strPagina)
         Assert.Contains("id=""ReportToolbar1""", strHtml)
         Assert.Contains("id=""ReportViewer1""", strHtml)
+        Assert.Equal("utf-8", objNavegador.Charset)
     End Sub
 
 End Class
