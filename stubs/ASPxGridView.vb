@@ -119,12 +119,6 @@ Namespace DevExpress.Web.ASPxGridView
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As GridViewDataColumn
-            Get
-                Return _colunas(index)
-            End Get
-        End Property
-
         Public ReadOnly Property Count As Integer
             Get
                 Return _colunas.Count
@@ -372,6 +366,7 @@ Namespace DevExpress.Web.ASPxGridView
             Dim colunas As List(Of GridViewDataColumn) = Columns.Where(Function(c) c.Visible AndAlso c.VisibleIndex >= 0).OrderBy(Function(c) c.VisibleIndex).ToList()
             Dim id As String = "#" & ClientID
             Dim clique As Boolean = SettingsBehavior.AllowSelectByRowClick
+            Dim chamada As String = "window[" & Js(NomeCliente) & "]."
             Dim borda As String = "1px solid #CFCFCF"
             Dim bordaCelula As String = ""
             Select Case Settings.GridLines
@@ -408,7 +403,6 @@ Namespace DevExpress.Web.ASPxGridView
             End If
             For i As Integer = _pagina * tamanho To Math.Min(linhas.Length, (_pagina + 1) * tamanho) - 1
                 Dim linha As DataRow = linhas(i)
-                Dim chamada As String = "window[" & Js(NomeCliente) & "]."
                 h.Append("<tr class=""sgr").Append(If((i - _pagina * tamanho) Mod 2 = 1, " sga", ""))
                 h.Append(If(ChavesSelecionadas.Contains(Chave(linha)), " sgs", ""))
                 h.Append(""" data-row=""").Append(Enc(Json.Serialize(DadosLinha(linha)))).Append("""")
