@@ -1,5 +1,6 @@
 /* Dados de exemplo (arquivo em UTF-8: rodar com isql -ch UTF8, como faz scripts/firebird.sh).
-   - Empresa 1 (a única que PesquisaDocumento lê).
+   - Empresa 1 (a que PesquisaDocumento lê sem usuário) e empresa 2, só com o usuário BRUNO (mesma
+     senha de ANA) e o seu documento 1 de 2021.
    - Usuário: login ANA, senha senha123 (a tela envia em maiúsculas; SENHA_USR é a saída de
      "mono 003_SydaviaCriptografa/example/bin/Debug/Exemplo.exe SENHA123"). Liberado o tipo 4 (PORTARIA).
    - 14 documentos, exercícios 2021 a 2024. Não publicáveis: 8 e 12 (PORTARIA, o usuário ANA vê) e
@@ -14,6 +15,10 @@ INSERT INTO GR_EMPRESA (COD_EMP, NOME_EMP, CIDADE_EMP, UF_EMP) VALUES (1, 'Prefe
 
 INSERT INTO SE_SSE_USUARIO (COD_USR, COD_EMP_USR, NOME_USR, LOGIN_USR, SENHA_USR) VALUES (1, 1, 'Ana Lúcia Pereira', 'ANA', '171419056064691B');
 INSERT INTO SE_USER_TIPODOC (COD_EMP_UTP, COD_USR_UTP, COD_TPO_UTP) VALUES (1, 1, 4);
+
+INSERT INTO GR_EMPRESA (COD_EMP, NOME_EMP, CIDADE_EMP, UF_EMP) VALUES (2, 'Câmara Municipal de São Bento', 'São Bento', 'SP');
+INSERT INTO SE_SSE_USUARIO (COD_USR, COD_EMP_USR, NOME_USR, LOGIN_USR, SENHA_USR) VALUES (2, 2, 'Bruno Costa', 'BRUNO', '171419056064691B');
+INSERT INTO DIG_DOC VALUES (2, 1, 2021, '001/2021', '2021-04-12', 'APROVA O REGIMENTO INTERNO DA CAMARA', 1, NULL, NULL, NULL, NULL, NULL, NULL, 'S');
 
 INSERT INTO DIG_TIPODOC (EMPRESA_TPO, CODIGO_TPO, NOME_TPO) VALUES (1, 1, 'DECRETO');
 INSERT INTO DIG_TIPODOC (EMPRESA_TPO, CODIGO_TPO, NOME_TPO) VALUES (1, 2, 'LEI');

@@ -44,6 +44,11 @@ Public Class BancoTests
         Assert.Null(objUsuario.Codigo)
     End Sub
 
+    <Fact>
+    Public Sub UsuarioLoginValido_LoginEmMinusculasEntra()
+        Assert.Equal("", New Usuario().UsuarioLoginValido(ConnectionString, "ana", "SENHA123"))
+    End Sub
+
     <Theory>
     <InlineData("2021", "", "", "", "", "", "", "", "1,2,3,4")>
     <InlineData("", "01/03/2021", "31/05/2021", "", "", "", "", "", "2,3")>

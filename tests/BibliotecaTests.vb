@@ -18,6 +18,11 @@ Public Class BibliotecaTests
         Dim objOutraChave As New Criptografa("chave")
         objOutraChave.Texto = "SENHA123"
         Assert.NotEqual(objCifra.CriptoHex, objOutraChave.CriptoHex)
+
+        Dim objLongo As New Criptografa()
+        objLongo.Texto = New String("A"c, 300)
+        objDecifra.CriptoHex = objLongo.CriptoHex
+        Assert.Equal(objLongo.Texto, objDecifra.Texto)
     End Sub
 
     <Fact>
@@ -29,6 +34,19 @@ Public Class BibliotecaTests
         Assert.Equal("Default.aspx", objParametros.LinkBotaoSair)
         Assert.Equal("localhost/3050:" & objParametros.PastaBase, objConexao.Database)
         Assert.Equal("WIN1252", objConexao.Charset)
+    End Sub
+
+    <Fact>
+    Public Sub XMLParametros_UsuarioESenhaDoBancoVemDoArquivo()
+        Dim strPasta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(Path.Combine(strPasta, "AppParametros"))
+        File.WriteAllText(Path.Combine(strPasta, "AppParametros", "SED Parametros.XML"),
+                          File.ReadAllText(Path.Combine(Raiz, "001_ASP", "src", "AppParametros", "SED Parametros.XML")).Replace("SYSDBA", "LEITOR").Replace("&lt;FIREBIRD_PASSWORD&gt;", "outra"))
+        Dim objConexao As New FbConnectionStringBuilder(New XMLParametros(strPasta).AppWebParametros.ConnectionString)
+
+        Assert.Equal("LEITOR", objConexao.UserID)
+        Assert.Equal("outra", objConexao.Password)
+        Directory.Delete(strPasta, True)
     End Sub
 
     <Fact>

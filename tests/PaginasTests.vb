@@ -13,8 +13,8 @@ Public Class PaginasTests
         Return objNavegador
     End Function
 
-    Private Shared Function Entra(objNavegador As Navegador) As Navegador
-        Assert.Equal("", objNavegador.Metodo("LoginSED.aspx", "ValidarAcesso", New With {.strUsuarioLogin = "ana", .strUsuarioSenha = "senha123"}))
+    Private Shared Function Entra(objNavegador As Navegador, Optional strLogin As String = "ana") As Navegador
+        Assert.Equal("", objNavegador.Metodo("LoginSED.aspx", "ValidarAcesso", New With {.strUsuarioLogin = strLogin, .strUsuarioSenha = "senha123"}))
         Return objNavegador
     End Function
 
@@ -69,6 +69,8 @@ Public Class PaginasTests
         Assert.Equal("1,2,3,4", Pesquisa(Sessao(), "txtExercicio", "2021").Coluna("CODIGO_DOC"))
         Assert.Equal("", Pesquisa(Sessao(), "txtTipoDocumento", "4", "txtExercicio", "2022").Coluna("CODIGO_DOC"))
         Assert.Equal("8", Pesquisa(Entra(Sessao()), "txtTipoDocumento", "4", "txtExercicio", "2022").Coluna("CODIGO_DOC"))
+        ' BRUNO is of company 2: he sees its documents, not company 1's.
+        Assert.Equal("1", Pesquisa(Entra(Sessao(), "bruno"), "txtExercicio", "2021").Coluna("CODIGO_DOC"))
     End Sub
 
     <Fact>
@@ -94,6 +96,10 @@ Public Class PaginasTests
 
     <Fact>
     Public Sub ConsultaTipo_FiltraEDepoisRestauraAPesquisa()
+        Dim objSessaoNova As New Navegador()
+        objSessaoNova.Abrir("PesqTipoDocumento.aspx")
+        Assert.Equal("1,2,3,4", objSessaoNova.Coluna("CODIGO_TPO"))
+
         Dim objNavegador As Navegador = Pesquisa(Sessao(), "txtExercicio", "2021")
         Assert.Equal("PesqTipoDocumento.aspx", objNavegador.Metodo("PesquisaSED.aspx", "LimpaSessaoCadastrosBasicos", New With {.strPagina = "PesqTipoDocumento.aspx"}))
 
@@ -113,6 +119,9 @@ Public Class PaginasTests
     <Fact>
     Public Sub AbrirDocumento_UmAnexoVariosOuNenhum()
         Dim objNavegador As Navegador = Pesquisa(Sessao(), "txtExercicio", "2021")
+        ' The search leaves no row selected: the button does nothing.
+        objNavegador.PostBack("btnAbrirDoc")
+        Assert.Equal("PesquisaSED.aspx", objNavegador.Pagina)
 
         objNavegador.Seleciona("CODIGO_DOC", "1")
         Assert.Contains("window.open('Visualiza_Pdf.aspx?Arq=DOC0001-1.pdf'", objNavegador.PostBack("btnAbrirDoc"))
@@ -131,6 +140,8 @@ Public Class PaginasTests
     <Fact>
     Public Sub Detalhe_PalavrasDoItemPorPagina()
         Dim objNavegador As Navegador = Pesquisa(Sessao(), "Opcao1", "rbCorpoDoc", "txtBuscaPalavras", "pavimentação")
+        objNavegador.PostBack("btnVerDetalhe")
+        Assert.Equal("PesquisaSED.aspx", objNavegador.Pagina)
         ' Items 1 and 2 of document 3 share the grid's key: the second one is picked.
         objNavegador.Seleciona("CHAVE_IND", "DOC0003-2.pdf")
         Assert.Contains("ConsultaDetalheDoc();", objNavegador.PostBack("btnVerDetalhe"))
@@ -143,7 +154,7 @@ Public Class PaginasTests
 
     <Fact>
     Public Sub VisualizaPdf_MostraOArquivoSoDaPasta()
-        Dim objNavegador As Navegador = Sessao()
+        Dim objNavegador As New Navegador()
         Assert.StartsWith("%PDF", objNavegador.Abrir("Visualiza_Pdf.aspx?Arq=DOC0001-1.pdf"))
         Assert.Equal(HttpStatusCode.NotFound, objNavegador.Status("Visualiza_Pdf.aspx?Arq=../Web.config"))
     End Sub

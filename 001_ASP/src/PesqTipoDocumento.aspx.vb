@@ -12,7 +12,8 @@ Partial Class PesqTipoDocumento
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get
-            ' Gives Nothing when the session lacks the parameters.
+            ' A new session (expired, or the page opened directly) loads the parameters here.
+            If Session("AppParametros") Is Nothing Then Session("AppParametros") = New XMLParametros(Server.MapPath(".")).AppWebParametros
             Return CType(Session("AppParametros"), AppParametros)
         End Get
     End Property

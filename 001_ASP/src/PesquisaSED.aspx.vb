@@ -16,6 +16,7 @@ Partial Public Class PesquisaSED
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get
+            If Session("AppParametros") Is Nothing Then Session("AppParametros") = New XMLParametros(Server.MapPath(".")).AppWebParametros
             Return Session("AppParametros")
         End Get
     End Property
@@ -440,6 +441,7 @@ Partial Public Class PesquisaSED
         Dim dtbAnexos As New DataTable
         Dim strArquivo As String
 
+        If grdVisualiza.GetSelectedFieldValues("CODIGO_DOC").Count = 0 Then Exit Sub
         dtbAnexos = objSED.ListaAnexos(grdVisualiza.GetSelectedFieldValues("EMPRESA_DOC")(0).ToString, grdVisualiza.GetSelectedFieldValues("CODIGO_DOC")(0).ToString)
 
         If dtbAnexos.Rows.Count > 0 Then
@@ -461,6 +463,7 @@ Partial Public Class PesquisaSED
     End Sub
 
     Protected Sub btnVerDetalhe_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVerDetalhe.Click
+        If grdVisualiza.GetSelectedFieldValues("CODIGO_DOC").Count = 0 Then Exit Sub
         CType(Session("colParametrosDetalhes"), Dictionary(Of String, String)).Clear()
         CType(Session("colParametrosDetalhes"), Dictionary(Of String, String)).Add("Empresa", grdVisualiza.GetSelectedFieldValues("EMPRESA_DOC")(0).ToString)
         CType(Session("colParametrosDetalhes"), Dictionary(Of String, String)).Add("Codigo", grdVisualiza.GetSelectedFieldValues("CODIGO_DOC")(0).ToString)

@@ -17,6 +17,7 @@ Partial Public Class Visualiza_Pdf
 
     Private ReadOnly Property AppWebParametros() As AppParametros
         Get
+            If Session("AppParametros") Is Nothing Then Session("AppParametros") = New XMLParametros(Server.MapPath(".")).AppWebParametros
             Return DirectCast(Session("AppParametros"), AppParametros)
         End Get
     End Property

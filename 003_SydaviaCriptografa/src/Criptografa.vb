@@ -78,7 +78,7 @@ Public Class Criptografa
 
         For i = 1 To SText.Length
             sNum = Mid(Me.FKey, (i Mod Me.FKey.Length) + 1, 1)
-            B = AscW(sNum) + i
+            B = (AscW(sNum) + i) Mod 256
             sChar = Mid(SText, i, 1)
             strCrip += ChrW(AscW(sChar) Xor B)
         Next
@@ -94,7 +94,7 @@ Public Class Criptografa
 
         For i = 1 To SText.Length
             sNum = Mid(Me.FKey, (i Mod Me.FKey.Length) + 1, 1)
-            B = AscW(sNum) + i
+            B = (AscW(sNum) + i) Mod 256
             sChar = Mid(SText, i, 1)
             strCrip += ChrW(AscW(sChar) Xor B)
         Next

@@ -9,6 +9,8 @@ Public Class AppParametros
     Public Property DataSourceFirebird As String
     Public Property LocalPDF As String
     Public Property LinkBotaoSair As String
+    Public Property UsuarioFirebird As String
+    Public Property SenhaFirebird As String
     Public Property ConnectionString As String
 
     ''' <summary>

@@ -139,7 +139,7 @@ Public Class SED
                      "LEFT JOIN DIG_CAIXA         X ON X.CODIGO_CAX  = D.CODIGO_CAX_DOC AND X.EMPRESA_CAX = D.EMPRESA_DOC                " & _
                      "LEFT JOIN DIG_PASTA         P ON P.CODIGO_PST  = D.CODIGO_PST_DOC AND P.EMPRESA_PST = D.EMPRESA_DOC               " & _
                      "WHERE                                                                                                                  " & _
-                     "(D.EMPRESA_DOC = 1)                                                                                    "
+                     "(D.EMPRESA_DOC = @EMPRESA)                                                                             "
 
             Dim sQuery01 As String = sQuery
             Dim sQuery02 As String = String.Empty
@@ -226,7 +226,8 @@ Public Class SED
             'JUNTA AS DUAS QUERY PARA EXIBIR A PESQUISA GERAL
             sQueryFullText = sQuery01 & sQuery02 & sQuery03 & " ORDER BY  T.NOME_TPO, D.EXERCICIO_DOC, D.NUMERO_DOC"
 
-            Pesquisa = UsoGeral.ExecutaQueryAsDataTable(sQueryFullText, ConnectionString, "PESQUISA")
+            ' Sem usuário (strCodEmpresa vazio) a pesquisa fica na empresa 1.
+            Pesquisa = UsoGeral.ExecutaQueryAsDataTable(sQueryFullText, ConnectionString, "PESQUISA", New FbParameter("@EMPRESA", IIf(strCodEmpresa = String.Empty, "1", strCodEmpresa)))
 
         Catch ex As Exception
             Throw New Exception("Classe SED -> Método PesquisaDocumento", ex)

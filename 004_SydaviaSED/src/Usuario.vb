@@ -76,7 +76,7 @@ Public Class Usuario
             sql.Append("select cod_usr, cod_emp_usr, nome_usr, senha_usr, login_usr    ")
             sql.Append("from se_sse_usuario                                                ")
             ' Single quotes in the login are doubled so they stay inside the SQL literal.
-            sql.Append("where upper(login_usr) = '" & strLogin.Trim.Replace("'", "''") & "'")
+            sql.Append("where upper(login_usr) = '" & strLogin.Trim.ToUpper.Replace("'", "''") & "'")
 
             dtUsuario = UsoGeral.ExecutaQueryAsDataTable(sql.ToString, connectionString, "USUARIO")
 

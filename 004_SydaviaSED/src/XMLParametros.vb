@@ -34,6 +34,8 @@ Public Class XMLParametros
             Me.AppWebParametros.DataSourceFirebird = dr("DataSourceFirebird").ToString.Trim
             Me.AppWebParametros.LocalPDF = dr("LocalPDF").ToString.Trim
             Me.AppWebParametros.LinkBotaoSair = dr("LinkBotaoSair").ToString.Trim
+            Me.AppWebParametros.UsuarioFirebird = dr("UsuarioFirebird").ToString.Trim
+            Me.AppWebParametros.SenhaFirebird = dr("SenhaFirebird").ToString
             ' Must run after the fields above are set, because MontaConnectionString reads them.
             Me.AppWebParametros.ConnectionString = Me.MontaConnectionString
 
@@ -51,8 +53,8 @@ Public Class XMLParametros
 
         Try
             fbCSB = New FbConnectionStringBuilder
-            fbCSB.UserID = "SYSDBA"
-            fbCSB.Password = "<FIREBIRD_PASSWORD>"
+            fbCSB.UserID = AppWebParametros.UsuarioFirebird
+            fbCSB.Password = AppWebParametros.SenhaFirebird
 
             If blnIsServidorRemoto Then
                 ' The result takes the form host/port:path, for example

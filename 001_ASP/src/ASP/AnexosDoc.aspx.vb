@@ -127,7 +127,7 @@ Namespace ASP
             parser.AddParsedSubObject(BuildControlLinkAjaxLoaderIE9())
             ' The stylesheet links sit between literals that close and open IE conditional-comment
             ' branches. Moving a link between these literals changes which browsers load it.
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]><!-->" & vbCrLf & vbTab & vbTab))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]>" & vbCrLf & vbTab & vbTab))
             ' These are the same files as the non-IE pair. Only the IE9 branch loads different
             ' stylesheets.
             parser.AddParsedSubObject(BuildControlLinkPadraoIE8())

@@ -103,7 +103,7 @@ Public Class default_aspx
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1977, 297, True))
         parser.AddParsedSubObject(Me.__BuildControl__control4())
         parser.AddParsedSubObject(Me.__BuildControl__control5())
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    " & vbCrLf & "    <!--[if lt IE 9]><!-->" & vbCrLf & "    "))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    " & vbCrLf & "    <!--[if lt IE 9]>" & vbCrLf & "    "))
         parser.AddParsedSubObject(Me.__BuildControl__control6())
         parser.AddParsedSubObject(Me.__BuildControl__control7())
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "        " & vbCrLf & "    <!--[if !IE]><!-->" & vbCrLf & "    "))

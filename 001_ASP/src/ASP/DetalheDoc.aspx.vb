@@ -123,7 +123,7 @@ Public Partial Class detalhedoc_aspx
         ' This closes the conditional block that holds the IE9 stylesheets and opens the one for
         ' older IE. Each pair of links must stay inside its own block, or a browser loads both
         ' stylesheet sets.
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]><!-->" & vbCrLf & vbTab & vbTab))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]>" & vbCrLf & vbTab & vbTab))
         linkPadraoOldIE = BuildControlLinkPadraoOldIE()
         parser.AddParsedSubObject(linkPadraoOldIE)
         linkLoaderOldIE = BuildControlLinkLoaderOldIE()

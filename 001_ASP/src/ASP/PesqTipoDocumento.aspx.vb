@@ -118,7 +118,7 @@ Namespace ASP
             ' The stylesheet links must stay between these conditional-comment literals and the
             ' resource literals around them. Moving a link changes which browsers load that
             ' stylesheet.
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]><!-->" & vbCrLf & vbTab & vbTab))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]>" & vbCrLf & vbTab & vbTab))
             link3 = Me.__BuildControl__control5()
             parser.AddParsedSubObject(link3)
             link4 = Me.__BuildControl__control6()

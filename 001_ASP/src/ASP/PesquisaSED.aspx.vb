@@ -132,7 +132,7 @@ Partial Public Class pesquisased_aspx
         ' Each endif/if marker here decides which browsers load the links between it and the next
         ' marker: link1 and link2 come before this one, link3 and link4 before the next, and link5
         ' and link6 before the last. Moving a link across a marker changes who loads it.
-        __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    <!--[if lt IE 9]><!-->" & vbCrLf & "    "))
+        __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    <!--[if lt IE 9]>" & vbCrLf & "    "))
         link3 = Me.__BuildControl__control6()
         __parser.AddParsedSubObject(link3)
         link4 = Me.__BuildControl__control7()

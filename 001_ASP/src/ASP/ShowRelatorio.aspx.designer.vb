@@ -120,7 +120,7 @@ Public Class showrelatorio_aspx
         parser.AddParsedSubObject(ie9Styles)
         ie9Loader = __BuildControl__control5()
         parser.AddParsedSubObject(ie9Loader)
-        parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]><!-->" & vbCrLf & vbTab & vbTab))
+        parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]>" & vbCrLf & vbTab & vbTab))
         oldIeStyles = __BuildControl__control6()
         parser.AddParsedSubObject(oldIeStyles)
         oldIeLoader = __BuildControl__control7()

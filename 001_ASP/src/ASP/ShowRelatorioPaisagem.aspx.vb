@@ -129,7 +129,7 @@ Namespace ASP
             parser.AddParsedSubObject(linkIE9Style)
             linkIE9Loader = Me.__BuildControl__control5()
             parser.AddParsedSubObject(linkIE9Loader)
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]><!-->" & vbCrLf & vbTab & vbTab))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbTab & "<![endif]-->" & vbCrLf & vbTab & vbCrLf & vbTab & "<!--[if lt IE 9]>" & vbCrLf & vbTab & vbTab))
             linkOldIEStyle = Me.__BuildControl__control6()
             parser.AddParsedSubObject(linkOldIEStyle)
             linkOldIELoader = Me.__BuildControl__control7()

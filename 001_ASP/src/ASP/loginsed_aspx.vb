@@ -125,7 +125,7 @@ Namespace ASP
             parser.AddParsedSubObject(linkIE9Loader)
             ' The trailing "<!-->" closes the comment at once, so browsers other than IE also read
             ' the links that follow. IE before version 9 reads them through the condition.
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    <!--[if lt IE 9]><!-->" & vbCrLf & "    "))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    <!--[if lt IE 9]>" & vbCrLf & "    "))
             linkOldPadrao = __BuildControl__control5()
             parser.AddParsedSubObject(linkOldPadrao)
             linkOldLoader = __BuildControl__control6()
