@@ -2,7 +2,7 @@
    - Empresa 1 (a que PesquisaDocumento lê sem usuário) e empresa 2, só com o usuário BRUNO (mesma
      senha de ANA) e o seu documento 1 de 2021.
    - Usuário: login ANA, senha senha123 (a tela envia em maiúsculas; SENHA_USR é a saída de
-     "mono 003_SydaviaCriptografa/example/bin/Debug/Exemplo.exe SENHA123"). Liberado o tipo 4 (PORTARIA).
+     "mono SydaviaCriptografa/example/bin/Debug/Exemplo.exe SENHA123"). Liberado o tipo 4 (PORTARIA).
    - 14 documentos, exercícios 2021 a 2024. Não publicáveis: 8 e 12 (PORTARIA, o usuário ANA vê) e
      11 (OFÍCIO, ninguém vê). Anônimo vê 11 documentos; ANA vê 13. O 13 tem PUBLICAVEL_DOC nulo.
    - Anexos (arquivo = CHAVE_IND na pasta PDF): documento 2 nenhum; 1 um (DOC0001-1.pdf);

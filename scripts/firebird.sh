@@ -1,6 +1,6 @@
 #!/bin/bash
 # Servidor Firebird 3 do site: instala (firebird3.0-server), define a senha do SYSDBA (a de
-# SenhaFirebird em 001_ASP/src/AppParametros/SED Parametros.XML), inicia o servidor em
+# SenhaFirebird em ASP/Site/AppParametros/SED Parametros.XML), inicia o servidor em
 # 127.0.0.1:3050 e cria a base a partir de database/.
 # Uso: bash scripts/firebird.sh [--recreate]   (--recreate apaga e recria a base)
 set -euo pipefail

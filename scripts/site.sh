@@ -1,11 +1,11 @@
 #!/usr/bin/env bash
-# Serves the site of 001_ASP/src (already built) on 127.0.0.1:$SED_PORT (default 8080):
+# Serves the site of ASP/Site (already built) on 127.0.0.1:$SED_PORT (default 8080):
 # mono-fastcgi-server4 runs the precompiled pages behind nginx. A site left running by an earlier
 # call is stopped first. Logs and sockets go to .run/.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 porta="${SED_PORT:-8080}"
-site="$PWD/001_ASP/src"
+site="$PWD/ASP/Site"
 run="$PWD/.run"
 mkdir -p "$run"
 

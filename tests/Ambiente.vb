@@ -4,7 +4,7 @@ Imports Sydavia.SED
 
 ''' <summary>
 ''' Raiz do repositório (tirada do local de tests/bin/Tests.dll) e a conexão montada como o site a
-''' monta, pelo arquivo de parâmetros de 001_ASP/src.
+''' monta, pelo arquivo de parâmetros de ASP/Site.
 ''' </summary>
 Public Module Ambiente
 
@@ -17,7 +17,7 @@ Public Module Ambiente
 
     Public ReadOnly Property ConnectionString As String
         Get
-            Return New XMLParametros(Path.Combine(Raiz, "001_ASP", "src")).AppWebParametros.ConnectionString
+            Return New XMLParametros(Path.Combine(Raiz, "ASP", "Site")).AppWebParametros.ConnectionString
         End Get
     End Property
 

@@ -27,7 +27,7 @@ Public Class BibliotecaTests
 
     <Fact>
     Public Sub XMLParametros_LeArquivoEMontaConexao()
-        Dim objParametros As AppParametros = New XMLParametros(Path.Combine(Raiz, "001_ASP", "src")).AppWebParametros
+        Dim objParametros As AppParametros = New XMLParametros(Path.Combine(Raiz, "ASP", "Site")).AppWebParametros
         Dim objConexao As New FbConnectionStringBuilder(objParametros.ConnectionString)
 
         Assert.Equal("PDF", objParametros.LocalPDF)
@@ -41,7 +41,7 @@ Public Class BibliotecaTests
         Dim strPasta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(Path.Combine(strPasta, "AppParametros"))
         File.WriteAllText(Path.Combine(strPasta, "AppParametros", "SED Parametros.XML"),
-                          File.ReadAllText(Path.Combine(Raiz, "001_ASP", "src", "AppParametros", "SED Parametros.XML")).Replace("SYSDBA", "LEITOR").Replace("&lt;FIREBIRD_PASSWORD&gt;", "outra"))
+                          File.ReadAllText(Path.Combine(Raiz, "ASP", "Site", "AppParametros", "SED Parametros.XML")).Replace("SYSDBA", "LEITOR").Replace("&lt;FIREBIRD_PASSWORD&gt;", "outra"))
         Dim objConexao As New FbConnectionStringBuilder(New XMLParametros(strPasta).AppWebParametros.ConnectionString)
 
         Assert.Equal("LEITOR", objConexao.UserID)
