@@ -49,7 +49,6 @@ Partial Class LoginSED
         ' If the session has no AppParametros, this throws before the Try, so nothing is stored in
         ' objErro.
         Dim strConn As String = CType(System.Web.HttpContext.Current.Session("AppParametros"), AppParametros).ConnectionString
-        Dim intcodigoEmpresa As Integer = CType(System.Web.HttpContext.Current.Session("CodigoEmpresa"), Integer)
         Dim strValidarAcesso As String = String.Empty
 
         ' Login and password are passed on upper-cased, so inputs that differ only in case reach

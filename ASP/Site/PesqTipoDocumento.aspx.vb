@@ -38,7 +38,7 @@ Partial Class PesqTipoDocumento
         End If
 
         'Atualiza grid a partir da sessão
-        grdVisualiza.DataSource() = Session("dtbCadastrosBasicos")
+        grdVisualiza.DataSource = Session("dtbCadastrosBasicos")
         grdVisualiza.DataBind()
 
         'Configura Aparencia Grid

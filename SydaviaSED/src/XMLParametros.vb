@@ -48,11 +48,10 @@ Public Class XMLParametros
     End Sub
 
     Private Function MontaConnectionString() As String
-        Dim blnIsServidorRemoto As Boolean = IIf(AppWebParametros.PastaBase.Contains("/"), True, False)
+        Dim blnIsServidorRemoto As Boolean = AppWebParametros.PastaBase.Contains("/")
         Dim fbCSB As FbConnectionStringBuilder = New FbConnectionStringBuilder
 
         Try
-            fbCSB = New FbConnectionStringBuilder
             fbCSB.UserID = AppWebParametros.UsuarioFirebird
             fbCSB.Password = AppWebParametros.SenhaFirebird
 
@@ -67,7 +66,7 @@ Public Class XMLParametros
             fbCSB.DataSource = AppWebParametros.DataSourceFirebird
             ' PortaFirebird must be an integer string such as "3050". Otherwise the conversion
             ' throws and is rethrown wrapped as "MontaConnectionString".
-            fbCSB.Port = CInt(Convert.ToInt32(AppWebParametros.PortaFirebird))
+            fbCSB.Port = Convert.ToInt32(AppWebParametros.PortaFirebird)
             fbCSB.ConnectionLifeTime = 60
             ' Pooled connections have a 60-second lifetime. The pool may shrink to zero and never
             ' holds more than 50.

@@ -409,11 +409,11 @@ Namespace ASP
         End Function
 
         <DebuggerNonUserCode>
-        Private Sub BuildControlTree(pageControl As anexosdoc_aspx)
+        Private Sub BuildControlTree(targetPage As anexosdoc_aspx)
             ' Runs before any control is created, so the tree is built under the culture chosen
             ' for the request.
             InitializeCulture()
-            Dim parser As IParserAccessor = pageControl
+            Dim parser As IParserAccessor = targetPage
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
             parser.AddParsedSubObject(BuildControlHead1())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<body>" & vbCrLf & vbTab))

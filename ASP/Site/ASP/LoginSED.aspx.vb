@@ -123,15 +123,15 @@ Namespace ASP
             parser.AddParsedSubObject(linkIE9Padrao)
             linkIE9Loader = __BuildControl__control4()
             parser.AddParsedSubObject(linkIE9Loader)
-            ' The trailing "<!-->" closes the comment at once, so browsers other than IE also read
-            ' the links that follow. IE before version 9 reads them through the condition.
+            ' Only IE before version 9 reads the next two links, through this condition; other
+            ' browsers treat the block as a comment.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->" & vbCrLf & "    <!--[if lt IE 9]>" & vbCrLf & "    "))
             linkOldPadrao = __BuildControl__control5()
             parser.AddParsedSubObject(linkOldPadrao)
             linkOldLoader = __BuildControl__control6()
             parser.AddParsedSubObject(linkOldLoader)
-            ' This uses the same pattern. IE versions that honour conditional comments skip to the
-            ' endif, while other browsers load the next two links.
+            ' The trailing "<!-->" closes the comment at once, so browsers other than IE read the next
+            ' two links, while IE versions that honour conditional comments skip to the endif.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <![endif]-->                                   " & vbCrLf & "    <!--[if !IE]><!-->                             " & vbCrLf & "    "))
             linkPadrao = __BuildControl__control7()
             parser.AddParsedSubObject(linkPadrao)

@@ -50,7 +50,7 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control3() As HtmlTitle
             Dim title As New HtmlTitle()
-            Dim parser As IParserAccessor = CType(title, IParserAccessor)
+            Dim parser As IParserAccessor = title
             parser.AddParsedSubObject(New LiteralControl("Tela de Impressão"))
             Return title
         End Function
@@ -119,7 +119,7 @@ Namespace ASP
             Dim linkOldIELoader As HtmlLink
             Dim linkOtherStyle As HtmlLink
             Dim linkOtherLoader As HtmlLink
-            Dim parser As IParserAccessor = CType(head, IParserAccessor)
+            Dim parser As IParserAccessor = head
             parser.AddParsedSubObject(title)
             ' Each pair of links must stay between its opening and closing literal. The literals
             ' carry the conditional-comment markers that group the links, and only Internet
@@ -450,9 +450,8 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control43(ByVal __ctrl As ReportToolbarComboBoxStyle)
-            ' The cast exposes Margins on the combo box style; the values are the same as the
-            ' label spacing, plus zero vertical margins.
-            Me.__BuildControl__control44(CType(__ctrl, ReportToolbarBoxStyle).Margins)
+            ' The values are the same as the label spacing, plus zero vertical margins.
+            Me.__BuildControl__control44(__ctrl.Margins)
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -545,7 +544,7 @@ Namespace ASP
             form.ID = "form1"
             Dim toolbar As ReportToolbar
             Dim viewer As ReportViewer
-            Dim parser As IParserAccessor = CType(form, IParserAccessor)
+            Dim parser As IParserAccessor = form
             ' divPagina fixes the layout width at 1180px, matching the toolbar. The toolbar and
             ' viewer must stay inside it for the shared width and centring to hold.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <div>" & vbCrLf & "        <div id=""divPagina"" style=""position:relative; width:1180px;"">" & vbCrLf & vbCrLf & "            "))
@@ -566,7 +565,7 @@ Namespace ASP
             Me.InitializeCulture()
             Dim head As HtmlHead
             Dim form As HtmlForm
-            Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+            Dim parser As IParserAccessor = __ctrl
             ' The XHTML 1.0 Transitional doctype is written ahead of the html tag, so it must stay
             ' the first output; browsers pick their rendering mode from it.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
